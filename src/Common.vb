@@ -202,6 +202,17 @@ Public Class Common
         pDPI = pBitmap.HorizontalResolution.ToString & "x" & pBitmap.VerticalResolution.ToString
         pPixels = pBitmap.Size.Width.ToString & "x" & pBitmap.Size.Height.ToString
         pSize = pBitmap.PhysicalDimension.ToString
+        If pBitmap.RawFormat.Equals(ImageFormat.Bmp) Then
+            pType = "BMP"
+        ElseIf pBitmap.RawFormat.Equals(ImageFormat.Gif) Then
+            pType = "GIF"
+        ElseIf pBitmap.RawFormat.Equals(ImageFormat.Jpeg) Then
+            pType = "JPG"
+        ElseIf pBitmap.RawFormat.Equals(ImageFormat.Tiff) Then
+            pType = "TIF"
+        Else
+            pType = pBitmap.RawFormat.ToString.ToUpper
+        End If
     End Sub
     ''' <summary>
     ''' Item order matches Config.DelimeterType: 0 comma, 1 tab, 2 custom. A stored value outside
@@ -364,6 +375,13 @@ Public Class Common
         Dim x As Integer
         ' DataSource must be a DataTable and TableStyles(0) must hold a style for each column, or
         ' the cast or index throws.
+        If pGrid.TableStyles(0).GridColumnStyles.Count = 0 Then
+            ' Mono's grid binds a new table to the style it showed before, not to the new one, which
+            ' then has no columns; removing and adding the new style binds it.
+            Dim mStyle As DataGridTableStyle = pGrid.TableStyles(0)
+            pGrid.TableStyles.Remove(mStyle)
+            pGrid.TableStyles.Add(mStyle)
+        End If
         For x = 0 To CType(pGrid.DataSource, DataTable).Columns.Count - 1
             AutoSizeCol(pGrid, x)
         Next
