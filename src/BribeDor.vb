@@ -29,8 +29,19 @@ Public Class BribeDor
     Private Sub Initialize()
         Try
             CM = New Common
+            CM.InitializeListView(CM.ParameterList)
+            CM.SetListViewHeadersOCR(CM.ParameterList)
+            CM.ParameterList.Dock = DockStyle.Fill
+            pnlRegions.Controls.Add(CM.ParameterList)
+            CM.ParameterList.BringToFront()
+            AddHandler CM.ParameterList.SelectedIndexChanged, AddressOf ParameterList_SelectedIndexChanged
+            CM.RegionTypeComboBox(cboRegionType)
+            For Each mType As Common.BarcodeType In [Enum].GetValues(GetType(Common.BarcodeType))
+                cboBarcode.Items.Add(New Common.ComboBoxItem(mType, mType.ToString))
+            Next
+            cboBarcode.SelectedIndex = 0
             CM.RestoreListView(CM.ParameterList, CM.Config.RegionFileName)
-            CM.CreateRegionList(CM.ParameterList)
+            RegionsChanged()
         Catch ex As Exception
             MsgBox("Error opening OCR Folder. " & ex.Message)
         End Try
@@ -56,6 +67,94 @@ Public Class BribeDor
         Catch ex As Exception
             MsgBox("Error opening screen. " & ex.Message)
         End Try
+    End Sub
+#End Region
+
+#Region "  Step 1: Regions "
+    ''' <summary>
+    ''' Rebuilds CM.RegionList from the region list and shows the sample image with every region
+    ''' outlined.
+    ''' </summary>
+    Private Sub RegionsChanged()
+        Try
+            CM.CreateRegionList(CM.ParameterList)
+            If Not File.Exists(CM.Config.SampleFileName) Then Exit Sub
+            FIOCR1.ExtendedPictureBox = PictureBox10
+            FIOCR1.LoadPictureBox(CM.Config.SampleFileName)
+            Dim mImage As Bitmap = FIOCR1.PictureBox.ImageOriginal
+            For Each mRegion As Common.RegionParameter In CM.RegionList
+                CM.SetSquare(mImage, mRegion.X, mRegion.Y, mRegion.X + mRegion.Width - 1, mRegion.Y + mRegion.Height - 1)
+            Next
+            FIOCR1.PictureBox.ImageOriginal = mImage
+            FIOCR1.PictureBox.ScaleImage(pnlPicture.Width, pnlPicture.Height)
+        Catch ex As Exception
+            MsgBox("Error showing the regions. " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the fields from the selected region's columns, in RegionColumn order.
+    ''' </summary>
+    Private Sub ShowRegion()
+        If CM.ParameterList.SelectedItems.Count = 0 Then Exit Sub
+        Dim mItem As ListViewItem = CM.ParameterList.SelectedItems(0)
+        txtName.Text = mItem.SubItems(Common.RegionColumn.NAME).Text
+        CM.SetRegionType(cboRegionType, mItem.SubItems(Common.RegionColumn.REGION_TYPE).Text)
+        txtDescription.Text = mItem.SubItems(Common.RegionColumn.DESCRIPTION).Text
+        txtX.Value = CInt(mItem.SubItems(Common.RegionColumn.X).Text)
+        txtY.Value = CInt(mItem.SubItems(Common.RegionColumn.Y).Text)
+        txtWidth.Value = CInt(mItem.SubItems(Common.RegionColumn.WIDTH).Text)
+        txtHeight.Value = CInt(mItem.SubItems(Common.RegionColumn.HEIGHT).Text)
+        chkUpperCase.Checked = CBool(mItem.SubItems(Common.RegionColumn.UPPER_CASE).Text)
+        chkLowerCase.Checked = CBool(mItem.SubItems(Common.RegionColumn.LOWER_CASE).Text)
+        chkNumeric.Checked = CBool(mItem.SubItems(Common.RegionColumn.NUMERIC).Text)
+        chkSpecialCharacters.Checked = CBool(mItem.SubItems(Common.RegionColumn.SPECIAL_CHARACTERS).Text)
+        CM.SetBarcodeType(cboBarcode, mItem.SubItems(Common.RegionColumn.BARCODE).Text)
+        chkCheckSum.Checked = CBool(mItem.SubItems(Common.RegionColumn.CHECKSUM).Text)
+        chkOrientation.Checked = CBool(mItem.SubItems(Common.RegionColumn.ORIENTATION).Text)
+        txtCustomText.Text = mItem.SubItems(Common.RegionColumn.CUSTOM_TEXT).Text
+    End Sub
+
+    ''' <summary>
+    ''' Writes the fields back into the selected region's 16 columns.
+    ''' </summary>
+    Private Sub UpdateRegion()
+        If CM.ParameterList.SelectedItems.Count = 0 Then Exit Sub
+        Dim mType As Integer = CType(cboRegionType.SelectedItem, Common.ComboBoxItem).Value
+        Dim mValues As String() = {txtName.Text, mType.ToString, CM.GetRegionTypeDesc(cboRegionType, mType), txtDescription.Text, _
+            txtX.Value.ToString, txtY.Value.ToString, txtWidth.Value.ToString, txtHeight.Value.ToString, _
+            chkUpperCase.Checked.ToString, chkLowerCase.Checked.ToString, chkNumeric.Checked.ToString, chkSpecialCharacters.Checked.ToString, _
+            CType(cboBarcode.SelectedItem, Common.ComboBoxItem).Value.ToString, chkCheckSum.Checked.ToString, chkOrientation.Checked.ToString, txtCustomText.Text}
+        Dim mItem As ListViewItem = CM.ParameterList.SelectedItems(0)
+        For i As Integer = 0 To mValues.Length - 1
+            mItem.SubItems(i).Text = mValues(i)
+        Next
+        RegionsChanged()
+    End Sub
+
+    Private Sub OpenRegionFile()
+        OpenFileDialog1.Filter = "Region File(*.rg)|*.rg|All files (*.*)|*.*"
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            CM.Config.RegionFileName = OpenFileDialog1.FileName
+            CM.RestoreListView(CM.ParameterList, CM.Config.RegionFileName)
+            RegionsChanged()
+        End If
+    End Sub
+
+    Private Sub SaveRegionFile()
+        SaveFileDialog1.Filter = "Region File(*.rg)|*.rg"
+        If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            CM.Config.RegionFileName = SaveFileDialog1.FileName
+            CM.SaveListView(CM.ParameterList, CM.Config.RegionFileName)
+        End If
+    End Sub
+
+    Private Sub GetSampleImage()
+        OpenFileDialog1.Filter = "tif files (*.tif)|*.tif|bmp files (*.bmp)|*.bmp|jpeg files (*.jpeg)|*.jpeg|jpg files (*.jpg)|*.jpg|gif files (*.gif)|*.gif|All files (*.*)|*.*"
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            CM.Config.SampleFileName = OpenFileDialog1.FileName
+            RegionsChanged()
+        End If
     End Sub
 #End Region
 
@@ -144,6 +243,44 @@ Public Class BribeDor
     End Sub
 #End Region
 
+#Region "  Control Handlers "
+    Private Sub ParameterList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ShowRegion()
+        Catch ex As Exception
+            MsgBox("Error showing the region. " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub cbAddRegion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAddRegion.Click
+        CM.AddDefaultRegion(CM.ParameterList)
+        RegionsChanged()
+    End Sub
+
+    Private Sub cbDeleteRegion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDeleteRegion.Click
+        CM.DeleteListViewItem(CM.ParameterList)
+        RegionsChanged()
+    End Sub
+
+    Private Sub cbMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMoveUp.Click
+        CM.MoveListViewItem(CM.ParameterList, True)
+        RegionsChanged()
+    End Sub
+
+    Private Sub cbMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMoveDown.Click
+        CM.MoveListViewItem(CM.ParameterList, False)
+        RegionsChanged()
+    End Sub
+
+    Private Sub cbUpdateRegion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbUpdateRegion.Click
+        Try
+            UpdateRegion()
+        Catch ex As Exception
+            MsgBox("Error updating the region. " & ex.Message)
+        End Try
+    End Sub
+#End Region
+
 #Region "  Menu Handlers "
     Private Sub mnuProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProcess.Click
         ShowChild(Of frmFolder)()
@@ -155,6 +292,30 @@ Public Class BribeDor
 
     Private Sub mnuExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExport.Click
         ShowChild(Of frmExport)()
+    End Sub
+
+    Private Sub mnuOpenRegions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenRegions.Click
+        Try
+            OpenRegionFile()
+        Catch ex As Exception
+            MsgBox("Error opening the region file. " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub mnuSaveRegions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveRegions.Click
+        Try
+            SaveRegionFile()
+        Catch ex As Exception
+            MsgBox("Error saving the region file. " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub mnuSampleImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSampleImage.Click
+        Try
+            GetSampleImage()
+        Catch ex As Exception
+            MsgBox("Error opening the sample image. " & ex.Message)
+        End Try
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click

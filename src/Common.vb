@@ -344,7 +344,8 @@ Public Class Common
         Dim i As Integer
         mCount = pList.Items.Count
         For i = 0 To mCount - 1
-            If pList.Items.Item(i).Text = pValue Then
+            mComboItem = CType(pList.Items.Item(i), ComboBoxItem)
+            If mComboItem.Value = CDbl(pValue) Then
                 pList.SelectedIndex = i
                 Exit Sub
             End If
@@ -375,13 +376,17 @@ Public Class Common
         Dim x As Integer
         ' DataSource must be a DataTable and TableStyles(0) must hold a style for each column, or
         ' the cast or index throws.
+        ' Mono's grid keeps the style and the selected rows of the table it showed before: a new
+        ' table then gets no columns, and rows added to it are not shown. Binding the style and
+        ' the table again mends both.
         If pGrid.TableStyles(0).GridColumnStyles.Count = 0 Then
-            ' Mono's grid binds a new table to the style it showed before, not to the new one, which
-            ' then has no columns; removing and adding the new style binds it.
             Dim mStyle As DataGridTableStyle = pGrid.TableStyles(0)
             pGrid.TableStyles.Remove(mStyle)
             pGrid.TableStyles.Add(mStyle)
         End If
+        Dim mSource As Object = pGrid.DataSource
+        pGrid.DataSource = Nothing
+        pGrid.DataSource = mSource
         For x = 0 To CType(pGrid.DataSource, DataTable).Columns.Count - 1
             AutoSizeCol(pGrid, x)
         Next

@@ -22,7 +22,8 @@ Public Class FIOCR
     End Property
 
     Public Sub LoadPictureBox(ByVal pFile As String)
-        Using mImage As New Bitmap(pFile)
+        ' Read through a stream, so Mono's path mapping (MONO_IOMAP) applies to the name too.
+        Using mStream As New FileStream(pFile, FileMode.Open, FileAccess.Read), mImage As New Bitmap(mStream)
             ' New Bitmap(Image) is 32 bits a pixel, so SetPixel works on it even for a 1-bit scan.
             PictureBox.ImageOriginal = New Bitmap(mImage)
         End Using

@@ -16,6 +16,56 @@ Public Class StepTests
         Return mFolder
     End Function
 
+    Private Shared Function RegionNames(ByVal pMain As BribeDor) As String()
+        Return pMain.CM.RegionList.Cast(Of Common.RegionParameter).Select(Function(r) r.RegionName).ToArray
+    End Function
+
+    <Fact>
+    Public Sub DefineRegionsOnTheMainWindow()
+        Using mSession As New Session()
+            Dim mMain As BribeDor = mSession.Main
+            mSession.Image("sample.tif", "FILE 1", "B1")
+            mSession.Answer(mMain.OpenFileDialog1, Path.Combine(mSession.Folder, "Samples", "sample.tif"))
+            mMain.mnuSampleImage.PerformClick()
+            mMain.cbAddRegion.PerformClick()
+            mMain.cbAddRegion.PerformClick()
+            Assert.Equal({"Region0", "Region1"}, RegionNames(mMain))
+
+            ' The second becomes a barcode region, outlined on the sample image.
+            mMain.CM.ParameterList.Items(1).Selected = True
+            Assert.Equal("Region1", mMain.txtName.Text)
+            mMain.txtName.Text = "Code"
+            mMain.cboRegionType.SelectedIndex = 1
+            mMain.txtX.Value = 10
+            mMain.txtY.Value = 140
+            mMain.txtWidth.Value = 400
+            mMain.txtHeight.Value = 120
+            mMain.cboBarcode.SelectedIndex = 2
+            mMain.cbUpdateRegion.PerformClick()
+            Dim mCode As Common.RegionParameter = mMain.CM.RegionList(1)
+            Assert.Equal({"Code", "Barcode", "10", "140", "400", "120", "CODE128"}, {mCode.RegionName, mCode.RegionType_Desc, mCode.X.ToString, mCode.Y.ToString, mCode.Width.ToString, mCode.Height.ToString, mCode.Barcode.ToString})
+            Assert.Equal(Common.RegionType.BARCODE, mCode.RegionType)
+            Assert.Equal(Color.Red.ToArgb, mMain.FIOCR1.PictureBox.ImageOriginal.GetPixel(10, 140).ToArgb)
+
+            mMain.cbMoveUp.PerformClick()
+            Assert.Equal({"Code", "Region0"}, RegionNames(mMain))
+            mMain.CM.ParameterList.Items(1).Selected = True
+            mMain.cbDeleteRegion.PerformClick()
+            Assert.Equal({"Code"}, RegionNames(mMain))
+
+            Dim mFile As String = Path.Combine(mSession.Folder, "mine.rg")
+            mSession.Answer(mMain.SaveFileDialog1, mFile)
+            mMain.mnuSaveRegions.PerformClick()
+            mMain.cbAddRegion.PerformClick()
+            mSession.Answer(mMain.OpenFileDialog1, mFile)
+            mMain.mnuOpenRegions.PerformClick()
+            Assert.Equal({"Code"}, RegionNames(mMain))
+            Assert.Equal(Common.BarcodeType.CODE128, CType(mMain.CM.RegionList(0), Common.RegionParameter).Barcode)
+            Assert.Equal(mFile, mMain.CM.Config.RegionFileName)
+            Assert.Empty(mSession.Messages)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ProcessMultipleFilesReadsEachRegionAndStopsTheDemoAfterFive()
         Using mSession As New Session(Regions)
@@ -33,7 +83,7 @@ Public Class StepTests
             Assert.Equal("TIF", mFolder.lvFiles.Items(0).SubItems(Common.Results.TYPE).Text)
 
             ' A listed file that is gone when its turn comes is logged and the others still give rows.
-            For i As Integer = 1 To 5
+            For i As Integer = 1 To 4
                 File.Delete(Path.Combine(mSession.Folder, "Samples", "img" & i & ".tif"))
             Next
             AddHandler mFolder.lvFiles.ItemSelectionChanged,
@@ -42,7 +92,7 @@ Public Class StepTests
                 End Sub
             mFolder.cbProcessFiles.PerformClick()
             Assert.Equal("Done. There were 1 Errors.", mSession.Messages.Last)
-            Assert.Equal(1, mSession.Main.ProcessDataTable.Rows.Count)
+            Assert.Equal(2, mSession.Main.ProcessDataTable.Rows.Count)
             Assert.Contains("Error: File doesnt exist. img7.tif", mFolder.txtLog.Text)
         End Using
     End Sub
