@@ -30,6 +30,11 @@ Partial Class BribeDor
     Friend WithEvents mnuProcess As System.Windows.Forms.MenuItem
     Friend WithEvents mnuAudit As System.Windows.Forms.MenuItem
     Friend WithEvents mnuExport As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTools As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuRegister As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuAbout As System.Windows.Forms.MenuItem
     Friend WithEvents pnlLeft As System.Windows.Forms.Panel
     Friend WithEvents PictureBox10 As System.Windows.Forms.PictureBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
@@ -81,6 +86,11 @@ Partial Class BribeDor
         Me.mnuProcess = New System.Windows.Forms.MenuItem()
         Me.mnuAudit = New System.Windows.Forms.MenuItem()
         Me.mnuExport = New System.Windows.Forms.MenuItem()
+        Me.mnuTools = New System.Windows.Forms.MenuItem()
+        Me.mnuOptions = New System.Windows.Forms.MenuItem()
+        Me.mnuHelp = New System.Windows.Forms.MenuItem()
+        Me.mnuRegister = New System.Windows.Forms.MenuItem()
+        Me.mnuAbout = New System.Windows.Forms.MenuItem()
         Me.pnlLeft = New System.Windows.Forms.Panel()
         Me.PictureBox10 = New System.Windows.Forms.PictureBox()
         Me.Label10 = New System.Windows.Forms.Label()
@@ -125,7 +135,7 @@ Partial Class BribeDor
         '
         'MainMenu1
         '
-        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFile, Me.mnuSteps})
+        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFile, Me.mnuSteps, Me.mnuTools, Me.mnuHelp})
         '
         'mnuFile
         '
@@ -178,6 +188,33 @@ Partial Class BribeDor
         '
         Me.mnuExport.Index = 2
         Me.mnuExport.Text = "Export Results"
+        '
+        'mnuTools
+        '
+        Me.mnuTools.Index = 2
+        Me.mnuTools.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuOptions})
+        Me.mnuTools.Text = "&Tools"
+        '
+        'mnuOptions
+        '
+        Me.mnuOptions.Index = 0
+        Me.mnuOptions.Text = "Options"
+        '
+        'mnuHelp
+        '
+        Me.mnuHelp.Index = 3
+        Me.mnuHelp.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuRegister, Me.mnuAbout})
+        Me.mnuHelp.Text = "&Help"
+        '
+        'mnuRegister
+        '
+        Me.mnuRegister.Index = 0
+        Me.mnuRegister.Text = "Register"
+        '
+        'mnuAbout
+        '
+        Me.mnuAbout.Index = 1
+        Me.mnuAbout.Text = "About"
         '
         'pnlLeft
         '

@@ -42,6 +42,7 @@ Public Class BribeDor
             cboBarcode.SelectedIndex = 0
             CM.RestoreListView(CM.ParameterList, CM.Config.RegionFileName)
             RegionsChanged()
+            Registered = FIOCR1.Register(CM.Config.RegistrationCodes, CM.Config.RegistrationCodes2)
         Catch ex As Exception
             MsgBox("Error opening OCR Folder. " & ex.Message)
         End Try
@@ -138,6 +139,7 @@ Public Class BribeDor
             CM.Config.RegionFileName = OpenFileDialog1.FileName
             CM.RestoreListView(CM.ParameterList, CM.Config.RegionFileName)
             RegionsChanged()
+            Registered = FIOCR1.Register(CM.Config.RegistrationCodes, CM.Config.RegistrationCodes2)
         End If
     End Sub
 
@@ -154,6 +156,41 @@ Public Class BribeDor
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             CM.Config.SampleFileName = OpenFileDialog1.FileName
             RegionsChanged()
+        End If
+    End Sub
+#End Region
+
+#Region "  Dialogs "
+    ''' <summary>
+    ''' Shows the OCR component's filter values; Apply hands the changed ones back to it.
+    ''' </summary>
+    Private Sub ShowOptions()
+        Dim mOptions As New frmOptions
+        mOptions.txtDespeckle.Value = FIOCR1.Despeckle
+        mOptions.txtBrightness.Value = FIOCR1.Brightness
+        mOptions.txtCharacterHeight.Value = FIOCR1.MaxCharacterHeight
+        mOptions.txtCharacterWidth.Value = FIOCR1.MaxCharacterWidth
+        mOptions.txtFilterSize.Value = FIOCR1.MaxCharacterSize
+        If mOptions.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            FIOCR1.Despeckle = CInt(mOptions.txtDespeckle.Value)
+            FIOCR1.Brightness = CInt(mOptions.txtBrightness.Value)
+            FIOCR1.MaxCharacterHeight = CInt(mOptions.txtCharacterHeight.Value)
+            FIOCR1.MaxCharacterWidth = CInt(mOptions.txtCharacterWidth.Value)
+            FIOCR1.MaxCharacterSize = CInt(mOptions.txtFilterSize.Value)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Stores the codes entered in frmRegister and has the OCR component check them.
+    ''' </summary>
+    Private Sub ShowRegister()
+        Dim mRegister As New frmRegister
+        mRegister.mParent = Me
+        If mRegister.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            CM.Config.RegistrationCodes = mRegister.txtRegistrationCodes.Text
+            CM.Config.RegistrationCodes2 = mRegister.txtRegistrationCodes2.Text
+            CM.ConfigSerialize()
+            Registered = FIOCR1.Register(CM.Config.RegistrationCodes, CM.Config.RegistrationCodes2)
         End If
     End Sub
 #End Region
@@ -315,6 +352,31 @@ Public Class BribeDor
             GetSampleImage()
         Catch ex As Exception
             MsgBox("Error opening the sample image. " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub mnuOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOptions.Click
+        Try
+            ShowOptions()
+        Catch ex As Exception
+            MsgBox("Error opening Options. " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub mnuRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRegister.Click
+        Try
+            ShowRegister()
+        Catch ex As Exception
+            MsgBox("Error registering. " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+        Try
+            Dim mAbout As New frmAbout
+            mAbout.ShowDialog(Me)
+        Catch ex As Exception
+            MsgBox("Error opening About. " & ex.Message)
         End Try
     End Sub
 

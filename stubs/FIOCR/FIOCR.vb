@@ -1,11 +1,12 @@
 ' Stand-in for the vendor's OCR and barcode component, which the program holds as FIOCR1. The
 ' vendor's component cannot be had, so this one is written from the program's calls: it holds and
 ' shows the image, hands an area to Debian's tesseract command to read text and to ZXing.Net to
-' read a barcode.
+' read a barcode, and its registration check refuses every code.
 Imports System.Collections.Generic
 Imports System.Diagnostics
 Imports System.Drawing.Imaging
 Imports System.IO
+Imports System.Runtime.InteropServices
 Imports System.Threading
 Imports ZXing
 
@@ -13,6 +14,15 @@ Public Class FIOCR
 
     ' The image holder on ExtendedPictureBox.
     Public PictureBox As New FIPictureBox
+
+    ' Applied to an area before its text is read. Brightness runs from 1 (darkest) to 10
+    ' (lightest), 5 leaving the area as it is; dark groups of connected pixels fewer than
+    ' Despeckle, or taller, wider or of more pixels than the three maxima, are dropped.
+    Public Despeckle As Integer = 1
+    Public Brightness As Integer = 5
+    Public MaxCharacterHeight As Integer = 10000
+    Public MaxCharacterWidth As Integer = 10000
+    Public MaxCharacterSize As Integer = 100000
 
     ' The WinForms PictureBox that shows the images.
     Public WriteOnly Property ExtendedPictureBox() As PictureBox
@@ -33,6 +43,11 @@ Public Class FIOCR
         If pThread IsNot Nothing AndAlso pThread.IsAlive Then pThread.Abort()
     End Sub
 
+    ' The licence check of the vendor's component. The stand-in refuses every code.
+    Public Function Register(ByVal pCode As String, ByVal pCode2 As String) As Boolean
+        Return False
+    End Function
+
     ''' <summary>
     ''' Reads the text in the area with tesseract, limited to the characters that the four flags
     ''' allow. Lines are kept as tesseract gives them.
@@ -47,6 +62,7 @@ Public Class FIOCR
         Dim mBase As String = Path.GetTempFileName()
         Try
             Using mArea As Bitmap = Area(X, Y, Width, Height)
+                Filter(mArea)
                 mArea.Save(mBase & ".tif", ImageFormat.Tiff)
             End Using
             ' The whitelist goes in a config file, which needs no quoting of its characters; without
@@ -107,6 +123,58 @@ Public Class FIOCR
             Return mResult.Text
         End Using
     End Function
+
+    ' Applies Brightness, then turns white every dark group of connected pixels that Despeckle or
+    ' the three maxima drop.
+    Private Sub Filter(ByVal pArea As Bitmap)
+        Dim mWidth As Integer = pArea.Width
+        Dim mHeight As Integer = pArea.Height
+        Dim mData As BitmapData = pArea.LockBits(New Rectangle(0, 0, mWidth, mHeight), ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
+        Dim mPixels(mWidth * mHeight - 1) As Integer
+        Marshal.Copy(mData.Scan0, mPixels, 0, mPixels.Length)
+        Dim mGray(mPixels.Length - 1) As Integer
+        For i As Integer = 0 To mPixels.Length - 1
+            Dim mGrayValue As Integer = (((mPixels(i) >> 16) And 255) * 299 + ((mPixels(i) >> 8) And 255) * 587 + (mPixels(i) And 255) * 114) \ 1000
+            mGray(i) = Math.Max(0, Math.Min(255, mGrayValue + (Brightness - 5) * 25))
+        Next
+        Dim mSeen(mPixels.Length - 1) As Boolean
+        Dim mGroup As New List(Of Integer)
+        For mStart As Integer = 0 To mPixels.Length - 1
+            If mSeen(mStart) OrElse mGray(mStart) >= 128 Then Continue For
+            ' Gathers the dark pixels that touch mStart, corners included.
+            mGroup.Clear()
+            mGroup.Add(mStart)
+            mSeen(mStart) = True
+            Dim mLeft As Integer = mWidth, mRight As Integer = 0, mTop As Integer = mHeight, mBottom As Integer = 0
+            Dim n As Integer = 0
+            While n < mGroup.Count
+                Dim mX As Integer = mGroup(n) Mod mWidth
+                Dim mY As Integer = mGroup(n) \ mWidth
+                mLeft = Math.Min(mLeft, mX) : mRight = Math.Max(mRight, mX)
+                mTop = Math.Min(mTop, mY) : mBottom = Math.Max(mBottom, mY)
+                For mNextY As Integer = Math.Max(0, mY - 1) To Math.Min(mHeight - 1, mY + 1)
+                    For mNextX As Integer = Math.Max(0, mX - 1) To Math.Min(mWidth - 1, mX + 1)
+                        Dim mNext As Integer = mNextY * mWidth + mNextX
+                        If Not mSeen(mNext) AndAlso mGray(mNext) < 128 Then
+                            mSeen(mNext) = True
+                            mGroup.Add(mNext)
+                        End If
+                    Next
+                Next
+                n += 1
+            End While
+            If mGroup.Count < Despeckle OrElse mBottom - mTop + 1 > MaxCharacterHeight OrElse mRight - mLeft + 1 > MaxCharacterWidth OrElse mGroup.Count > MaxCharacterSize Then
+                For Each mPixel As Integer In mGroup
+                    mGray(mPixel) = 255
+                Next
+            End If
+        Next
+        For i As Integer = 0 To mPixels.Length - 1
+            mPixels(i) = &HFF000000 Or (mGray(i) << 16) Or (mGray(i) << 8) Or mGray(i)
+        Next
+        Marshal.Copy(mPixels, 0, mData.Scan0, mPixels.Length)
+        pArea.UnlockBits(mData)
+    End Sub
 
     ' A copy of the area of the loaded image, white where it lies outside the image.
     Private Function Area(ByVal X As Integer, ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer) As Bitmap

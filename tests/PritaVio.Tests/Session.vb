@@ -16,6 +16,7 @@ Public Class Session
     Public Folder As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString("N"))
     Public Messages As New List(Of String)
     Private mAnswers As New Dictionary(Of FileDialog, String)
+    Private mForms As New Dictionary(Of Type, Action(Of Form))
     Private WithEvents mTimer As New Timer With {.Interval = 100}
 
     ''' <summary>
@@ -47,9 +48,10 @@ Public Class Session
     End Sub
 
     ''' <summary>
-    ''' Draws a TIF image in Samples: pText at the top left, pBarcode as a Code 128 barcode below it.
+    ''' Draws a TIF image in Samples: pText at the top left, a bar pBarHeight tall beside it and
+    ''' pBarcode as a Code 128 barcode below.
     ''' </summary>
-    Public Sub Image(ByVal pName As String, ByVal pText As String, ByVal pBarcode As String)
+    Public Sub Image(ByVal pName As String, ByVal pText As String, ByVal pBarcode As String, Optional ByVal pBarHeight As Integer = 0)
         Using mImage As New Bitmap(600, 300), mGraphics As Graphics = Graphics.FromImage(mImage)
             mGraphics.Clear(Color.White)
             mGraphics.DrawString(pText, New Font("DejaVu Sans", 28), Brushes.Black, 20, 20)
@@ -57,6 +59,7 @@ Public Class Session
             mWriter.Options.Width = 300
             mWriter.Options.Height = 80
             mGraphics.DrawImage(mWriter.Write(pBarcode), 20, 150)
+            mGraphics.FillRectangle(Brushes.Black, 300, 10, 8, pBarHeight)
             mImage.Save(Path.Combine(Folder, "Samples", pName), ImageFormat.Tiff)
         End Using
     End Sub
@@ -68,6 +71,13 @@ Public Class Session
         mAnswers(pDialog) = pFile
     End Sub
 
+    ''' <summary>
+    ''' The next time a dialog of type T shows, pAnswer is called with it.
+    ''' </summary>
+    Public Sub Answer(Of T As Form)(ByVal pAnswer As Action(Of T))
+        mForms(GetType(T)) = Sub(f) pAnswer(CType(f, T))
+    End Sub
+
     Public Function Child(Of T As Form)() As T
         Return Main.MdiChildren.OfType(Of T).Single
     End Function
@@ -77,6 +87,10 @@ Public Class Session
             If mForm.GetType.Name = "MessageBoxForm" AndAlso mForm.Visible Then
                 Messages.Add(CStr(Field(mForm.GetType, mForm, "msgbox_text")))
                 mForm.Close()
+            ElseIf mForms.ContainsKey(mForm.GetType) AndAlso mForm.Visible Then
+                Dim mAnswer As Action(Of Form) = mForms(mForm.GetType)
+                mForms.Remove(mForm.GetType)
+                mAnswer(mForm)
             End If
         Next
         For Each mDialog As FileDialog In mAnswers.Keys.ToArray
