@@ -139,7 +139,6 @@ Public Class BribeDor
             CM.Config.RegionFileName = OpenFileDialog1.FileName
             CM.RestoreListView(CM.ParameterList, CM.Config.RegionFileName)
             RegionsChanged()
-            Registered = FIOCR1.Register(CM.Config.RegistrationCodes, CM.Config.RegistrationCodes2)
         End If
     End Sub
 
