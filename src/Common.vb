@@ -46,10 +46,11 @@ Public Class Common
             Stream = New FileStream(mConfigurationFileName, FileMode.Create)
             formatter = New XmlSerializer(GetType(ConfigurationClass))
             formatter.Serialize(Stream, Me.Config)
-            Stream.Close()
         Catch ex
             ' The original exception is dropped; callers see only ExecutionEngineException.
             Throw New System.ExecutionEngineException("Error: unable to create config file")
+        Finally
+            If Not Stream Is Nothing Then Stream.Close()
         End Try
     End Sub
     Public Function ConfigDeserialize()
@@ -64,9 +65,10 @@ Public Class Common
             ' Replaces Config wholesale; elements missing from the file keep the field initializer
             ' values.
             Config = CType(formatter.Deserialize(Stream), ConfigurationClass)
-            Stream.Close()
         Catch ex
             Throw New System.ExecutionEngineException("Error: unable to open config file")
+        Finally
+            If Not Stream Is Nothing Then Stream.Close()
         End Try
     End Function
     ' In the utility class:
@@ -439,8 +441,7 @@ Public Class Common
             mDataColumn.ColumnName = UNIQUE_NAME
             mDataTable.Columns.Add(mDataColumn)
             ' Region names become column names, so two regions with the same name, or one named
-            ' UNIQUE_NAME, raise DuplicateNameException. The handler then returns the table with
-            ' the columns added so far.
+            ' UNIQUE_NAME, raise DuplicateNameException, which the handler passes on.
             For i = 0 To mCount - 1
                 mRegion = CType(RegionList(i), RegionParameter)
                 mColumnName = mRegion.RegionName
@@ -452,7 +453,7 @@ Public Class Common
             Return mDataTable
         Catch ex As Exception
 
-            Return mDataTable
+            Throw
         End Try
     End Function
     Public Sub SetFolderFiles(ByRef pList As System.Windows.Forms.ListView)

@@ -31,9 +31,10 @@ Public Class frmAbout
         lblVersion.Text = "Version " & mAssemblyVersion.ToString
         lblBuild.Text = "Built on " & mAssemblyDate
 
-        ' The relative path resolves against the current directory, not the program folder; a
-        ' missing or non-RTF file throws.
-        txtAbout.LoadFile("About.rtf")
+        ' About.rtf is read from the program folder, whatever the current directory; a missing file
+        ' leaves the text empty, and a non-RTF file throws.
+        Dim lAbout As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "About.rtf")
+        If File.Exists(lAbout) Then txtAbout.LoadFile(lAbout)
     End Sub
 #End Region
 

@@ -94,9 +94,10 @@ Public Class frmAudit
         Try
             Dim mNumberOfBoxes As Integer
             mNumberOfBoxes = CM.RegionList.Count()
-            ' Hidden first, so a missing file leaves no image shown. The box is made visible again
-            ' only when the file exists.
+            ' Hidden and forgotten first, so a missing or unreadable file leaves no image shown and
+            ' the next row reloads its own. The box is made visible again only when a file loads.
             PictureBox1.Visible = False
+            CM.Config.AuditFile = ""
             If File.Exists(pFile) Then
                 mParent.FIOCR1.LoadPictureBox(pFile)
                 Dim mImageOrig As Bitmap = mParent.FIOCR1.PictureBox.ImageOriginal
@@ -343,7 +344,7 @@ Public Class frmAudit
                 mParent.FIOCR1.PictureBox.ScaleImage(mWidth, mHeight)
             End If
         Catch Excep As Exception
-            Throw (New System.Exception(Excep.Message))
+            MsgBox("Error loading image. " + Excep.Message)
         End Try
     End Sub
     Private Sub cbRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbRefresh.Click
@@ -364,7 +365,11 @@ Public Class frmAudit
         End Try
     End Sub
     Private Sub cbGetResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGetResults.Click
-        GetFile()
+        Try
+            GetFile()
+        Catch err As Exception
+            MsgBox("Error getting Results from File. " + err.Message)
+        End Try
     End Sub
 
     Private Sub cbSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSave.Click

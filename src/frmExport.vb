@@ -205,6 +205,7 @@ Partial Public Class frmExport
 
     Public Sub ProcessCSV(ByVal pFile As String)
 
+        Dim oStreamWriter As StreamWriter
         Try
 
             Dim r As Object 'For counting 
@@ -227,7 +228,6 @@ Partial Public Class frmExport
 
 
             'open file for writing
-            Dim oStreamWriter As StreamWriter
             oStreamWriter = New StreamWriter(strCSVFile)
 
             xlDataColumn = New DataColumn()
@@ -275,6 +275,7 @@ Partial Public Class frmExport
         Finally
 
             Cursor.Current = Cursors.Arrow
+            If Not oStreamWriter Is Nothing Then oStreamWriter.Close()
 
         End Try
 
@@ -435,12 +436,11 @@ Partial Public Class frmExport
                     Dim strmReport As IO.Stream = SaveFileDialog1.OpenFile()
                     If Not strmReport Is Nothing Then
 
-                        Dim strmWriter As New System.IO.StreamWriter(strmReport)
-                        ' Trim removes the newline after the last row, and WriteLine adds exactly
-                        ' one back.
-                        strmWriter.WriteLine(Me.txtText.Text.Trim)
-                        strmWriter.Close()
-                        strmReport.Close()
+                        Using strmWriter As New System.IO.StreamWriter(strmReport)
+                            ' Trim removes the newline after the last row, and WriteLine adds
+                            ' exactly one back.
+                            strmWriter.WriteLine(Me.txtText.Text.Trim)
+                        End Using
                     End If
 
                 End If

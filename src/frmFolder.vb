@@ -148,6 +148,7 @@ Public Class frmFolder
                 If System.IO.File.Exists(FileName) = True Then
                     myBitmap = New Bitmap(FileName)
                     CM.GetAttributes(myBitmap, RecType, SubRecNo, FullPathName, LegalName)
+                    myBitmap.Dispose()
                     row = mDataTable.NewRow
                     ret = mParent.ProcessOneFile(FileName, row, ",", FileName2, ProgressBar1, Message)
                     ' A failed file adds no row; Message holds the reason written to the log.
@@ -208,7 +209,7 @@ Public Class frmFolder
             If mAbort = True Then MsgBox("Process Aborted")
             ' Left True after every run; the next run clears it before the loop.
             mAbort = True
-            ' Only the bitmap from the last existing file is still referenced here.
+            ' Disposes the bitmap of a file whose GetAttributes threw.
             If myBitmap IsNot Nothing Then myBitmap.Dispose()
         End Try
     End Sub

@@ -53,8 +53,7 @@ Public Class DialogTests
     <Fact>
     Public Sub AboutShowsTheVersionAndItsText()
         Using mSession As New Session()
-            ' The program starts in its build folder, beside About.rtf.
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "About.rtf"), Path.Combine(mSession.Folder, "About.rtf"))
+            ' The current folder is not the program's, which holds About.rtf.
             Dim mVersion As String = ""
             Dim mText As String = ""
             mSession.Answer(Of frmAbout)(Sub(f)

@@ -132,6 +132,20 @@ Public Class StepTests
             Dim mImage As Bitmap = mSession.Main.FIOCR1.PictureBox.ImageOriginal
             Assert.Equal({Color.Red.ToArgb, Color.Red.ToArgb}, {mImage.GetPixel(10, 10).ToArgb, mImage.GetPixel(10, 140).ToArgb})
 
+            ' A row whose image is gone, then one whose file is no image, hide it; going back to the
+            ' first row shows its image again.
+            Dim mFirst As Integer = If(mAudit.DataGrid1.Item(0, 0).ToString.EndsWith("img1.tif"), 0, 1)
+            Dim mSecond As String = Path.Combine(mSession.Folder, "Samples", "img2.tif")
+            File.Delete(mSecond)
+            For i As Integer = 1 To 2
+                mAudit.DataGrid1.CurrentCell = New DataGridCell(1 - mFirst, i)
+                Assert.False(mAudit.PictureBox1.Visible)
+                mAudit.DataGrid1.CurrentCell = New DataGridCell(mFirst, i)
+                Assert.True(mAudit.PictureBox1.Visible)
+                File.WriteAllText(mSecond, "not an image")
+            Next
+            Assert.StartsWith("Error loading image.", mSession.Messages.Last)
+
             mSession.Answer(mAudit.SaveFileDialog1, Path.Combine(mSession.Folder, "run.sav"))
             mAudit.cbSave.PerformClick()
             Assert.True(File.Exists(Path.Combine(mSession.Folder, "run.sav2")))
@@ -140,6 +154,13 @@ Public Class StepTests
             mAudit.cbGetResults.PerformClick()
             Assert.Equal(mSession.Main.ProcessDataTable.Rows.Cast(Of DataRow).Select(Function(r) r.ItemArray),
                          mSession.Main.AuditDataTable.Rows.Cast(Of DataRow).Select(Function(r) r.ItemArray))
+
+            ' A results file that cannot be read gives a message, and the grid keeps its rows.
+            File.WriteAllText(Path.Combine(mSession.Folder, "bad.sav"), "<Results>")
+            mSession.Answer(mAudit.OpenFileDialog1, Path.Combine(mSession.Folder, "bad.sav"))
+            mAudit.cbGetResults.PerformClick()
+            Assert.StartsWith("Error getting Results from File.", mSession.Messages.Last)
+            Assert.Equal(2, mSession.Main.AuditDataTable.Rows.Count)
         End Using
     End Sub
 
