@@ -31,7 +31,7 @@ Partial Public Class frmExport
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents txtText As System.Windows.Forms.TextBox
     Friend WithEvents txtXML As System.Windows.Forms.RichTextBox
-    Friend WithEvents txtCSV As System.Windows.Forms.DataGrid
+    Friend WithEvents dgCSV As System.Windows.Forms.DataGrid
     Friend WithEvents sbpDemo As System.Windows.Forms.StatusBarPanel
     Friend WithEvents sbpText As System.Windows.Forms.StatusBarPanel
     Friend WithEvents Label10 As System.Windows.Forms.Label
@@ -52,12 +52,12 @@ Partial Public Class frmExport
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
         Me.txtText = New System.Windows.Forms.TextBox()
         Me.txtXML = New System.Windows.Forms.RichTextBox()
-        Me.txtCSV = New System.Windows.Forms.DataGrid()
+        Me.dgCSV = New System.Windows.Forms.DataGrid()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.pnlTop.SuspendLayout()
         CType(Me.sbpDemo, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.sbpText, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtCSV, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgCSV, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'pnlTop
@@ -212,15 +212,15 @@ Partial Public Class frmExport
         Me.txtXML.Text = ""
         Me.txtXML.WordWrap = False
         '
-        'txtCSV
+        'dgCSV
         '
-        Me.txtCSV.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtCSV.DataMember = ""
-        Me.txtCSV.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.txtCSV.Location = New System.Drawing.Point(228, 132)
-        Me.txtCSV.Name = "txtCSV"
-        Me.txtCSV.Size = New System.Drawing.Size(128, 100)
-        Me.txtCSV.TabIndex = 15
+        Me.dgCSV.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgCSV.DataMember = ""
+        Me.dgCSV.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.dgCSV.Location = New System.Drawing.Point(228, 132)
+        Me.dgCSV.Name = "dgCSV"
+        Me.dgCSV.Size = New System.Drawing.Size(128, 100)
+        Me.dgCSV.TabIndex = 15
         '
         'Label10
         '
@@ -237,7 +237,7 @@ Partial Public Class frmExport
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(756, 566)
         Me.ControlBox = False
-        Me.Controls.Add(Me.txtCSV)
+        Me.Controls.Add(Me.dgCSV)
         Me.Controls.Add(Me.txtXML)
         Me.Controls.Add(Me.txtText)
         Me.Controls.Add(Me.sbProcess)
@@ -253,7 +253,7 @@ Partial Public Class frmExport
         Me.pnlTop.ResumeLayout(False)
         CType(Me.sbpDemo, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.sbpText, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtCSV, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgCSV, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub

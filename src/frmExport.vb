@@ -37,7 +37,7 @@ Partial Public Class frmExport
             '-------------------------
             'centralize textboxes
             '-------------------------
-            txtCSV.Dock = DockStyle.Fill
+            dgCSV.Dock = DockStyle.Fill
             ' All three preview controls fill the same area, and the radio button handlers keep
             ' only one visible.
             txtXML.Dock = DockStyle.Fill
@@ -96,8 +96,8 @@ Partial Public Class frmExport
             Cursor.Current = Cursors.WaitCursor
 
             'init
-            Dim SearchTerm1 As String
-            SearchTerm1 = CM.GetDelimiter(cboDelimiter, txtDelimiter.Text)
+            Dim strDelimiter As String
+            strDelimiter = CM.GetDelimiter(cboDelimiter, txtDelimiter.Text)
 
             Dim strText As String = ""
             j = 0
@@ -122,7 +122,7 @@ Partial Public Class frmExport
 
                     'add a delimiter except after last column
                     If i <> iCount - 1 Then
-                        strText &= SearchTerm1
+                        strText &= strDelimiter
                     End If
 
                 Next
@@ -364,24 +364,24 @@ Partial Public Class frmExport
                     objDataTable = mParent.AuditDataTable.Copy
 
                     'clear columns
-                    txtCSV.DataSource = Nothing
+                    dgCSV.DataSource = Nothing
                     ' Clearing before rebinding keeps styles from piling up on a repeated Run
                     ' Export, so TableStyles(0) is always the one just added.
-                    txtCSV.DataBindings.Clear()
-                    txtCSV.TableStyles.Clear()
+                    dgCSV.DataBindings.Clear()
+                    dgCSV.TableStyles.Clear()
 
                     'create table style
                     Dim myTS As New DataGridTableStyle(True)    'default to Column Header
-                    txtCSV.TableStyles.Add(myTS)
+                    dgCSV.TableStyles.Add(myTS)
                     ' The style applies only when the copied table's TableName equals this mapping
                     ' name. Otherwise the grid uses its default layout.
-                    txtCSV.TableStyles(0).MappingName = CM.DATATABLE_NAME
+                    dgCSV.TableStyles(0).MappingName = CM.DATATABLE_NAME
 
                     'attach data to control
-                    txtCSV.DataSource = objDataTable
+                    dgCSV.DataSource = objDataTable
 
                     'size each column
-                    Call CM.AutoSizeTable(txtCSV)
+                    Call CM.AutoSizeTable(dgCSV)
 
                     MsgBox("Done")
 
@@ -478,7 +478,7 @@ Partial Public Class frmExport
 
             ElseIf Me.rbCSV.Checked Then 'save as xls or csv
 
-                If Me.txtCSV.VisibleRowCount = 0 Then
+                If Me.dgCSV.VisibleRowCount = 0 Then
                     MsgBox("No data found. Run Export.")
                     Exit Try
                 End If
@@ -540,7 +540,7 @@ Partial Public Class frmExport
             If rbText.Checked Then
                 Me.txtText.Visible = True
                 Me.txtXML.Visible = False
-                Me.txtCSV.Visible = False
+                Me.dgCSV.Visible = False
 
                 ' Clearing the previews means Save writes nothing for this format until Run Export
                 ' is run again.
@@ -559,7 +559,7 @@ Partial Public Class frmExport
             If rbXML.Checked Then
                 Me.txtText.Visible = False
                 Me.txtXML.Visible = True
-                Me.txtCSV.Visible = False
+                Me.dgCSV.Visible = False
 
                 Me.txtXML.Text = ""
             End If
@@ -576,7 +576,7 @@ Partial Public Class frmExport
             If rbCSV.Checked Then
                 Me.txtText.Visible = False
                 Me.txtXML.Visible = False
-                Me.txtCSV.Visible = True
+                Me.dgCSV.Visible = True
 
                 Me.txtXML.Text = ""
             End If

@@ -36,7 +36,7 @@ Partial Class frmFolder
         Me.pnlPage = New System.Windows.Forms.Panel()
         Me.pnlRight = New System.Windows.Forms.Panel()
         Me.DataGrid1 = New System.Windows.Forms.DataGrid()
-        Me.customers = New System.Windows.Forms.DataGridTableStyle()
+        Me.tsResults = New System.Windows.Forms.DataGridTableStyle()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Splitter1 = New System.Windows.Forms.Splitter()
         Me.pnlLeft = New System.Windows.Forms.Panel()
@@ -203,13 +203,13 @@ Partial Class frmFolder
         Me.DataGrid1.Name = "DataGrid1"
         Me.DataGrid1.Size = New System.Drawing.Size(438, 334)
         Me.DataGrid1.TabIndex = 1
-        Me.DataGrid1.TableStyles.AddRange(New System.Windows.Forms.DataGridTableStyle() {Me.customers})
+        Me.DataGrid1.TableStyles.AddRange(New System.Windows.Forms.DataGridTableStyle() {Me.tsResults})
         '
-        'customers
+        'tsResults
         '
-        Me.customers.DataGrid = Me.DataGrid1
-        Me.customers.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.customers.MappingName = ""
+        Me.tsResults.DataGrid = Me.DataGrid1
+        Me.tsResults.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.tsResults.MappingName = ""
         '
         'Label4
         '
@@ -388,7 +388,7 @@ Partial Class frmFolder
     Friend WithEvents cbProcessFiles As System.Windows.Forms.Button
     Friend WithEvents txtImageFolder As System.Windows.Forms.TextBox
     Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
-    Friend WithEvents customers As System.Windows.Forms.DataGridTableStyle
+    Friend WithEvents tsResults As System.Windows.Forms.DataGridTableStyle
     Friend WithEvents cboExtensions As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents sbpDemo As System.Windows.Forms.StatusBarPanel

@@ -63,16 +63,16 @@ Public Class frmFolder
     Private Sub ProcessFiles()
         Dim i As Integer = 0
         Dim myBitmap As Bitmap
-        Dim RecType As String = ""
-        Dim SubRecNo As String = ""
+        Dim ImageDPI As String = ""
+        Dim ImagePixels As String = ""
         Dim FileName As String
         Dim lvItem As ListViewItem
         Dim ErrorCount As Integer
         Dim mCount As Integer = lvFiles.Items.Count
         FileName = ""
         Dim FileName2 As String = ""
-        Dim FullPathName As String = ""
-        Dim LegalName As String = ""
+        Dim ImageSize As String = ""
+        Dim ImageType As String = ""
 
         Dim ret As Boolean = True
         Dim Message As String = ""
@@ -147,16 +147,16 @@ Public Class frmFolder
                 Application.DoEvents()
                 If System.IO.File.Exists(FileName) = True Then
                     myBitmap = New Bitmap(FileName)
-                    CM.GetAttributes(myBitmap, RecType, SubRecNo, FullPathName, LegalName)
+                    CM.GetAttributes(myBitmap, ImageDPI, ImagePixels, ImageSize, ImageType)
                     myBitmap.Dispose()
                     row = mDataTable.NewRow
                     ret = mParent.ProcessOneFile(FileName, row, ",", FileName2, ProgressBar1, Message)
                     ' A failed file adds no row; Message holds the reason written to the log.
                     If ret = True Then
                         mDataTable.Rows.Add(row)
-                        lvItem.SubItems(3).Text = RecType
-                        lvItem.SubItems(4).Text = SubRecNo
-                        lvItem.SubItems(6).Text = LegalName
+                        lvItem.SubItems(3).Text = ImageDPI
+                        lvItem.SubItems(4).Text = ImagePixels
+                        lvItem.SubItems(6).Text = ImageType
                         lvItem.SubItems(2).Text = "Done"
                         CM.AutoSizeTable(DataGrid1)
                         If DataGrid1 IsNot Nothing Then
