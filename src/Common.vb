@@ -498,23 +498,23 @@ Public Class Common
         For i = 0 To mCount - 1
             mItem = pList.Items(i)
             mRegion = New RegionParameter
-            mRegion.RegionName = mItem.SubItems(0).Text
+            mRegion.RegionName = mItem.SubItems(RegionColumn.NAME).Text
             ' Column 1 holds the RegionType number; column 2 holds only its display text.
-            mRegion.RegionType = CType(Convert.ToInt32(mItem.SubItems(1).Text), RegionType)
-            mRegion.RegionType_Desc = mItem.SubItems(2).Text
-            mRegion.Region_Desc = mItem.SubItems(3).Text
-            mRegion.X = Convert.ToInt32(mItem.SubItems(4).Text)
-            mRegion.Y = Convert.ToInt32(mItem.SubItems(5).Text)
-            mRegion.Width = Convert.ToInt32(mItem.SubItems(6).Text)
-            mRegion.Height = Convert.ToInt32(mItem.SubItems(7).Text)
-            mRegion.Upper_Case = Convert.ToBoolean(mItem.SubItems(8).Text)
-            mRegion.Lower_Case = Convert.ToBoolean(mItem.SubItems(9).Text)
-            mRegion.Numeric = Convert.ToBoolean(mItem.SubItems(10).Text)
-            mRegion.Special_Characters = Convert.ToBoolean(mItem.SubItems(11).Text)
-            mRegion.Barcode = CType(Convert.ToInt32(mItem.SubItems(12).Text), BarcodeType)
-            mRegion.CheckSum = Convert.ToBoolean(mItem.SubItems(13).Text)
-            mRegion.Orientation = Convert.ToBoolean(mItem.SubItems(14).Text)
-            mRegion.Custom_Text = mItem.SubItems(15).Text
+            mRegion.RegionType = CType(Convert.ToInt32(mItem.SubItems(RegionColumn.REGION_TYPE).Text), RegionType)
+            mRegion.RegionType_Desc = mItem.SubItems(RegionColumn.REGION_TYPE_DESC).Text
+            mRegion.Region_Desc = mItem.SubItems(RegionColumn.DESCRIPTION).Text
+            mRegion.X = Convert.ToInt32(mItem.SubItems(RegionColumn.X).Text)
+            mRegion.Y = Convert.ToInt32(mItem.SubItems(RegionColumn.Y).Text)
+            mRegion.Width = Convert.ToInt32(mItem.SubItems(RegionColumn.WIDTH).Text)
+            mRegion.Height = Convert.ToInt32(mItem.SubItems(RegionColumn.HEIGHT).Text)
+            mRegion.Upper_Case = Convert.ToBoolean(mItem.SubItems(RegionColumn.UPPER_CASE).Text)
+            mRegion.Lower_Case = Convert.ToBoolean(mItem.SubItems(RegionColumn.LOWER_CASE).Text)
+            mRegion.Numeric = Convert.ToBoolean(mItem.SubItems(RegionColumn.NUMERIC).Text)
+            mRegion.Special_Characters = Convert.ToBoolean(mItem.SubItems(RegionColumn.SPECIAL_CHARACTERS).Text)
+            mRegion.Barcode = CType(Convert.ToInt32(mItem.SubItems(RegionColumn.BARCODE).Text), BarcodeType)
+            mRegion.CheckSum = Convert.ToBoolean(mItem.SubItems(RegionColumn.CHECKSUM).Text)
+            mRegion.Orientation = Convert.ToBoolean(mItem.SubItems(RegionColumn.ORIENTATION).Text)
+            mRegion.Custom_Text = mItem.SubItems(RegionColumn.CUSTOM_TEXT).Text
             RegionList.Add(mRegion)
         Next
     End Sub
@@ -612,7 +612,7 @@ Public Class Common
             I = I + 1
             For Each lvi In lv.Items
                 rvalue = "Region" + I.ToString.Trim
-                If (lvi.SubItems(0).Text.Trim = rvalue) Then
+                If (lvi.SubItems(RegionColumn.NAME).Text.Trim = rvalue) Then
                     Flag = True
                 End If
             Next

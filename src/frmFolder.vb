@@ -134,9 +134,8 @@ Public Class frmFolder
                 End If
                 lvFiles.SelectedItems.Clear()
                 lvItem = lvFiles.Items(i)
-                ' SubItems(1) holds the full path used to open the file; the log uses SubItems(0),
-                ' and columns 2, 3, 4 and 6 are written below.
-                FileName = lvItem.SubItems(1).Text
+                ' The full path opens the file; the log names it by its file name alone.
+                FileName = lvItem.SubItems(Common.Results.FOLDER_FILE_NAME).Text
                 sbpStatus.Text = "Processing File " & (i + 1).ToString & " out of " & mCount.ToString
                 sbpFile.Text = FileName
                 lvItem.Selected = True
@@ -154,10 +153,10 @@ Public Class frmFolder
                     ' A failed file adds no row; Message holds the reason written to the log.
                     If ret = True Then
                         mDataTable.Rows.Add(row)
-                        lvItem.SubItems(3).Text = ImageDPI
-                        lvItem.SubItems(4).Text = ImagePixels
-                        lvItem.SubItems(6).Text = ImageType
-                        lvItem.SubItems(2).Text = "Done"
+                        lvItem.SubItems(Common.Results.DPI).Text = ImageDPI
+                        lvItem.SubItems(Common.Results.PIXELS).Text = ImagePixels
+                        lvItem.SubItems(Common.Results.TYPE).Text = ImageType
+                        lvItem.SubItems(Common.Results.STATUS).Text = "Done"
                         CM.AutoSizeTable(DataGrid1)
                         If DataGrid1 IsNot Nothing Then
                             ' ListCount counts only rows actually added, so before the increment
@@ -169,13 +168,13 @@ Public Class frmFolder
                         ListCount += 1
                     Else
                         ErrorCount = ErrorCount + 1
-                        lvItem.SubItems(2).Text = "Error"
-                        txtLog.Text &= "Error: processing file: " & lvItem.SubItems(0).Text & ". " & Message & ControlChars.NewLine
+                        lvItem.SubItems(Common.Results.STATUS).Text = "Error"
+                        txtLog.Text &= "Error: processing file: " & lvItem.SubItems(Common.Results.FILE_NAME).Text & ". " & Message & ControlChars.NewLine
                     End If
                 Else
                     ErrorCount = ErrorCount + 1
-                    lvItem.SubItems(2).Text = "Error"
-                    txtLog.Text &= "Error: File doesnt exist. " & lvItem.SubItems(0).Text & ControlChars.NewLine
+                    lvItem.SubItems(Common.Results.STATUS).Text = "Error"
+                    txtLog.Text &= "Error: File doesnt exist. " & lvItem.SubItems(Common.Results.FILE_NAME).Text & ControlChars.NewLine
                 End If
                 GC.Collect()
             Next
