@@ -151,8 +151,6 @@ Public Class Common
                 Next y
             Next
         Catch ex As Exception
-            Dim msg As String
-            msg = ex.Message
         End Try
     End Sub
     ''' <summary>
@@ -396,7 +394,6 @@ Public Class Common
     Public Sub AutoSizeCol(ByRef pGrid As DataGrid, ByVal pColumn As Integer)
         Dim intCount As Integer
         Dim intTotalReturn As Single
-        Dim intCurrReturn As Single
         Dim intRows As Integer
         Dim grfx As Graphics
         Dim sizeF As Drawing.SizeF
@@ -578,7 +575,6 @@ Public Class Common
     End Sub
     Public Sub DeleteListViewItem(ByRef lv As System.Windows.Forms.ListView)
         Dim lvi As ListViewItem
-        Dim i As Integer
         ' No Rows to Delete
         If lv.Items.Count = 0 Then
             Exit Sub
@@ -649,7 +645,6 @@ Public Class Common
     Public Sub MoveListViewItem(ByRef lv As System.Windows.Forms.ListView, ByVal moveUp As Boolean)
         Dim strTemp As String
         Dim i As Integer
-        Dim I1 As Integer
         Dim I2 As Integer
         With lv
             If .Items.Count = 0 Then Exit Sub
@@ -706,11 +701,11 @@ Public Class ConfigurationClass
         ' Preference Files
         Public RegionFileName As String = Directory.GetCurrentDirectory.ToString.Trim & "\Demo.rg"
         Public SampleFileName As String = Directory.GetCurrentDirectory.ToString.Trim & "\Samples\Sample1.tif"
-        Public DelimeterType As Integer = CType(0, Integer)
+        Public DelimeterType As Integer = 0
         Public DelimeterCustom As String = ""
-        Public Delimiter As String = CType(",", String)
+        Public Delimiter As String = ","
         Public FolderName As String = Directory.GetCurrentDirectory.ToString.Trim & "\Samples"
-        Public FileExtension As String = CType("TIF", String)
+        Public FileExtension As String = "TIF"
         Public AuditFile As String = ""
         Public RegistrationCodes As String = ""
         Public RegistrationCodes2 As String = ""

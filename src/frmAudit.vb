@@ -23,7 +23,6 @@ Public Class frmAudit
     Public RESIZE_PICTURE As Boolean = True
     Public LOADING As Boolean = False
     Public UpdateFlag As Boolean = False
-    Private mThickness As Integer = 7
 #End Region
 
 #Region "  Form Initialization/Display Methods "

@@ -86,11 +86,7 @@ Partial Public Class frmExport
     Private Sub ProcessText()
         Try
 
-            Dim strRow As String = ""
-            Dim Flag1 As Boolean = True
-            Dim pString As String = ""
             Dim i As Integer
-            Dim j As Integer
             Dim iCount As Integer
 
             Cursor.Current = Cursors.WaitCursor
@@ -100,7 +96,6 @@ Partial Public Class frmExport
             strDelimiter = CM.GetDelimiter(cboDelimiter, txtDelimiter.Text)
 
             Dim strText As String = ""
-            j = 0
 
 #Region " build Page text "
 
@@ -173,18 +168,15 @@ Partial Public Class frmExport
             ' added here.
             objDataSet.Tables.Add(objDataTable)
 
-            Dim strXMLFile As String
-            strXMLFile = pFile
-
             'export result set to xml file.
-            objDataSet.WriteXml(strXMLFile)
+            objDataSet.WriteXml(pFile)
 
             objDataTable.Reset()
             objDataSet.Reset()
             objDataSet.Dispose()
 
             'load XML file for viewing
-            Call txtXML.LoadFile(strXMLFile, RichTextBoxStreamType.PlainText)
+            Call txtXML.LoadFile(pFile, RichTextBoxStreamType.PlainText)
 
             MsgBox("Done")
 
@@ -208,8 +200,6 @@ Partial Public Class frmExport
         Dim oStreamWriter As StreamWriter
         Try
 
-            Dim r As Object 'For counting 
-
             Cursor.Current = Cursors.WaitCursor
 
             'create dataset
@@ -224,17 +214,12 @@ Partial Public Class frmExport
             'remove the Unique Name column
             xlDataTable.Columns.Remove(CM.UNIQUE_NAME)
 
-            Dim strCSVFile As String = pFile
-
 
             'open file for writing
-            oStreamWriter = New StreamWriter(strCSVFile)
-
-            xlDataColumn = New DataColumn()
+            oStreamWriter = New StreamWriter(pFile)
 
             'build heading
             For Each xlDataColumn In xlDataTable.Columns
-                r = r + 1
                 ' Every heading and value is followed by a tab, the last one too, so each line
                 ' ends in a tab before the CRLF. Columns A and B give "A<tab>B<tab>" then CRLF.
                 ' The file is tab-separated text even though it is named .xls.
@@ -243,19 +228,12 @@ Partial Public Class frmExport
             oStreamWriter.Write(vbCrLf)
 
             '----------------------------------------------
-            'loop thru each row of dataset updating counters
+            'loop thru each row of dataset
             '----------------------------------------------
-            r = 0
-
-            Dim xlColumnValue As Object = 0
-
             For Each xlDataRow In xlDataTable.Rows
-                xlColumnValue = xlColumnValue + 1
-                r = 1
 
                 'loop thru each column
                 For Each xlDataColumn In xlDataTable.Columns
-                    r = r + 1
                     oStreamWriter.Write(xlDataRow(xlDataColumn) & vbTab)
                 Next
                 oStreamWriter.Write(vbCrLf)

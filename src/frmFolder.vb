@@ -282,7 +282,6 @@ Public Class frmFolder
             mParent.FIOCR1.Process_Abort(mParent.MyThread)
 
         Catch ex As Exception
-            Dim str As String = ex.Message
         Finally
             cbProcessFiles.Enabled = True
             cbCancel.Enabled = False
