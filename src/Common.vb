@@ -71,7 +71,6 @@ Public Class Common
             If Not Stream Is Nothing Then Stream.Close()
         End Try
     End Function
-    ' In the utility class:
     Public Sub SaveListView(ByRef pList As System.Windows.Forms.ListView, ByVal pFileName As String)
         Dim ds As New DataSet
         Dim dt As DataTable

@@ -32,7 +32,7 @@ Public Class frmAudit
             ' line throws, and Load shows the error.
             mParent = Me.MdiParent
             CM = mParent.CM
-            'Verify the mIOCR1 is in the pnlDocument 
+            'Verify the FIOCR1 is in the pnlDocument
             mParent.FIOCR1.PictureBox.Close()
             mParent.FIOCR1.ExtendedPictureBox = PictureBox1
             Registration()
